@@ -51,7 +51,7 @@ Public Class frmMain
                 txtInstallPath.Text = InstallPath
                 ' The install path must end in a backslash, because subfolder names are appended
                 ' to it directly.
-                txtProfilesPath.Text = InstallPath & "Players\Profiles\"
+                txtProfilesPath.Text = InstallPath & "players\profiles\"
                 cboProfiles.Items.Add("All Profiles")
 
                 Dim di As New System.IO.DirectoryInfo(txtProfilesPath.Text)
@@ -59,9 +59,9 @@ Public Class frmMain
                 Dim dra As System.IO.DirectoryInfo
 
                 For Each dra In diar1
-                    ' Each item is a DirectoryInfo, so cboProfiles.Text is whatever its ToString
-                    ' gives. Backup and delete append that text to the profiles path.
-                    cboProfiles.Items.Add(dra)
+                    ' Each item is the folder's name. Backup and delete append that text to the
+                    ' profiles path.
+                    cboProfiles.Items.Add(dra.Name)
                 Next
 
                 cboProfiles.SelectedIndex = 0
@@ -133,7 +133,7 @@ Public Class frmMain
     End Sub
 
     Private Sub lblProfiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblProfiles.Click
-        Dim responseXml As Process = System.Diagnostics.Process.Start("explorer.exe", txtProfilesPath.Text)
+        Dim responseXml As Process = System.Diagnostics.Process.Start("explorer.exe", Path.GetFullPath(txtProfilesPath.Text))
         ' This blocks the form until the started explorer process exits.
         responseXml.WaitForExit()
         responseXml.Dispose()
