@@ -1,7 +1,3 @@
-Imports System.Diagnostics
-Imports System.Reflection
-Imports Microsoft.Win32
-
 ' Gives each test its own install and backup folder, and drives the program: in this process,
 ' answering its modal forms with a timer, or as a child process clicked with xdotool.
 Module Drive

@@ -85,7 +85,7 @@ Public Class FormTests
         Run("chmod", "+x '" & dir & "/explorer.exe'")
         Environment.SetEnvironmentVariable("PATH", dir & ":" & Environment.GetEnvironmentVariable("PATH"))
         Using f As Call_of_Duty_4_Backup.frmMain = Show(dir)
-            f.lblProfiles.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.lblProfiles, {EventArgs.Empty})
+            f.lblProfiles.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.lblProfiles, {EventArgs.Empty})
             Assert.Equal(dir & "/cod4/players/profiles/", File.ReadAllText(dir & "/explorer.exe.txt").TrimEnd())
         End Using
     End Sub

@@ -1,5 +1,3 @@
-Imports System.Diagnostics
-
 ' The jobs that end the program, run on the built program as a child process on this display.
 Public Class ProgramTests
     Implements IDisposable
