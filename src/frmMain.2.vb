@@ -11,6 +11,10 @@ Public Class frmMain
         Catch ex As ArgumentException
             MsgBox("You must provide a backup location in order to backup your files!")
             txtBackupto.Focus()
+            Exit Sub
+        Catch ex As IO.DirectoryNotFoundException
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
         MsgBox("Your backup is complete! Exiting...")
         End
@@ -55,7 +59,7 @@ Public Class frmMain
             ' Backup files overwrite same-named profile files; files only in the profiles folder
             ' stay.
             My.Computer.FileSystem.CopyDirectory(SaveFileto, InstallPath + "players\profiles\", True)
-        Catch ex As ArgumentNullException
+        Catch ex As IO.DirectoryNotFoundException
             MsgBox("You must provide a backup location in order to restore your files!")
             txtBackupto.Focus()
         End Try

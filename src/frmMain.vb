@@ -15,6 +15,10 @@ Public Class frmMain
             Catch ex As ArgumentException
                 MsgBox("You must provide a backup location in order to backup your files!")
                 txtBackupto.Focus()
+                Exit Sub
+            Catch ex As DirectoryNotFoundException
+                MsgBox(ex.Message)
+                Exit Sub
             End Try
 
             MsgBox("Your backup is complete! Exiting...")
@@ -29,6 +33,10 @@ Public Class frmMain
             Catch ex As ArgumentException
                 MsgBox("You must provide a backup location in order to backup your files!")
                 txtBackupto.Focus()
+                Exit Sub
+            Catch ex As DirectoryNotFoundException
+                MsgBox(ex.Message)
+                Exit Sub
             End Try
 
             MsgBox("Your backup is complete! Exiting...")
@@ -55,7 +63,7 @@ Public Class frmMain
                 cboProfiles.Items.Add("All Profiles")
 
                 Dim di As New System.IO.DirectoryInfo(txtProfilesPath.Text)
-                Dim diar1 As System.IO.DirectoryInfo() = di.GetDirectories()
+                Dim diar1 As System.IO.DirectoryInfo() = If(di.Exists, di.GetDirectories(), New System.IO.DirectoryInfo() {})
                 Dim dra As System.IO.DirectoryInfo
 
                 For Each dra In diar1
@@ -68,7 +76,7 @@ Public Class frmMain
 
             Else
                 MsgBox("COD 4 is not installed on this machine.  Please re-install COD 4 and try again!")
-                Me.Hide()
+                Me.Close()
             End If
         Else
             ' The default style offers only OK, so the program exits after this message.
@@ -103,7 +111,7 @@ Public Class frmMain
             ' Restore copies the whole backup folder over the profiles folder, whatever profile is
             ' selected. True overwrites existing files.
             My.Computer.FileSystem.CopyDirectory(SaveFileto, InstallPath & "players\profiles\", True)
-        Catch ex As ArgumentNullException
+        Catch ex As DirectoryNotFoundException
             MsgBox("You must provide a backup location in order to restore your files!")
             txtBackupto.Focus()
         End Try

@@ -9,6 +9,11 @@ Public Class FormTests
             Assert.Equal("All Profiles", f.cboProfiles.Text)
             Assert.Equal({"Alice", "All Profiles", "Bob"}, f.cboProfiles.Items.Cast(Of String)().OrderBy(Function(s) s))
         End Using
+        Directory.Delete(dir & "/cod4/players/profiles", True)
+        Using f As Call_of_Duty_4_Backup.frmMain = Show(dir)
+            Assert.Equal({"All Profiles"}, f.cboProfiles.Items.Cast(Of String)())
+            Assert.Equal("All Profiles", f.cboProfiles.Text)
+        End Using
     End Sub
 
     <Fact>
@@ -17,6 +22,7 @@ Public Class FormTests
         Using f As Call_of_Duty_4_Backup.frmMain = Show("")
             Assert.EndsWith(": COD 4 is not installed on this machine.  Please re-install COD 4 and try again!", Seen.Last())
             Assert.Empty(f.cboProfiles.Items)
+            Assert.False(f.Visible)
         End Using
     End Sub
 
@@ -46,6 +52,10 @@ Public Class FormTests
         Directory.CreateDirectory(dir & "/backup/Carol")
         File.WriteAllText(dir & "/backup/Carol/mpdata", "Carol's stats")
         Using f As Call_of_Duty_4_Backup.frmMain = Show(dir)
+            AnswerNext(DialogResult.OK)
+            f.btnRestore.PerformClick()
+            Assert.EndsWith(": You must provide a backup location in order to restore your files!", Seen.Last())
+
             ChooseFolder(f, dir & "/backup")
             f.btnRestore.PerformClick()
             Assert.Equal("Carol's stats", File.ReadAllText(dir & "/cod4/players/profiles/Carol/mpdata"))

@@ -49,12 +49,17 @@ Public Class ProgramTests
         Dim dir As String = NewInstall()
         program = Start(dir)
         ChooseBackupFolder()
+        ' A profile that has no folder is refused, and the program stays for another.
+        Click("All Profiles", 20, 8, "key ctrl+a type Carol")
+        Click("&Backup")
+        Click("OK")
         Click("All Profiles", 20, 8, "key ctrl+a type Bob")
         Click("&Backup")
         Click("OK")
         AssertEnds()
         Assert.True(File.Exists(dir & "/backup/Bob/mpdata"))
         Assert.False(Directory.Exists(dir & "/backup/Alice"))
+        Assert.False(Directory.Exists(dir & "/backup/Carol"))
     End Sub
 
     <Fact>
