@@ -125,12 +125,18 @@ Public Class frmMain
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Dim DeleteProfile As DialogResult
 
-        If cboProfiles.Text = "All Profiles" Then
+        ' An empty name would be the whole profiles folder, so it is refused like "All Profiles".
+        If cboProfiles.Text = "All Profiles" Or cboProfiles.Text = "" Then
             MsgBox("Coming in later version. You many not delete 'All Profiles' in this version")
         Else
             DeleteProfile = MsgBox("You are about to delete the profile: '" & cboProfiles.Text & "'" & vbNewLine & "Are you sure you want to delete this profile?", MsgBoxStyle.YesNo, "Delete Profile")
             If DeleteProfile = DialogResult.Yes Then
-                Directory.Delete(txtProfilesPath.Text & cboProfiles.Text, True)
+                Try
+                    Directory.Delete(txtProfilesPath.Text & cboProfiles.Text, True)
+                Catch ex As DirectoryNotFoundException
+                    MsgBox(ex.Message)
+                    Exit Sub
+                End Try
                 cboProfiles.Items.Remove(cboProfiles.SelectedItem)
                 ' Index 0 is always "All Profiles". It is added first and can never be deleted, so
                 ' it is still there after a removal.

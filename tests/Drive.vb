@@ -27,16 +27,18 @@ Module Drive
         Return f
     End Function
 
-    ' Answers the next modal form of this process with result.
-    Sub AnswerNext(result As DialogResult)
+    ' Answers the next modal forms of this process with results, one each.
+    Sub AnswerNext(ParamArray results As DialogResult())
         Dim t As New Timer With {.Interval = 100}
+        Dim answered As New List(Of Form)
         AddHandler t.Tick, Sub()
                                For Each o As Form In Application.OpenForms
-                                   If o.Modal Then
-                                       t.Dispose()
+                                   If o.Modal AndAlso Not answered.Contains(o) Then
+                                       answered.Add(o)
+                                       If answered.Count = results.Length Then t.Dispose()
                                        Dim text As FieldInfo = o.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                        If text IsNot Nothing Then Seen.Add(o.Text & ": " & CStr(text.GetValue(o)))
-                                       o.DialogResult = result
+                                       o.DialogResult = results(answered.Count - 1)
                                        Return
                                    End If
                                Next

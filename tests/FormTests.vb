@@ -84,6 +84,18 @@ Public Class FormTests
             f.btnDelete.PerformClick()
             Assert.EndsWith(": Coming in later version. You many not delete 'All Profiles' in this version", Seen.Last())
             Assert.True(Directory.Exists(dir & "/cod4/players/profiles/Bob"))
+
+            f.cboProfiles.Text = ""
+            AnswerNext(DialogResult.OK)
+            f.btnDelete.PerformClick()
+            Assert.EndsWith(": Coming in later version. You many not delete 'All Profiles' in this version", Seen.Last())
+            Assert.True(Directory.Exists(dir & "/cod4/players/profiles/Bob"))
+
+            f.cboProfiles.Text = "Carol"
+            AnswerNext(DialogResult.Yes, DialogResult.OK)
+            f.btnDelete.PerformClick()
+            Assert.EndsWith("players/profiles/Carol'.", Seen.Last())
+            Assert.Equal({"All Profiles", "Bob"}, f.cboProfiles.Items.Cast(Of String)())
         End Using
     End Sub
 
