@@ -65,7 +65,7 @@ Public Class frmMain
         End Try
     End Sub
 
-    Private Sub Label4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblBug.Click
+    Private Sub lblBug_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblBug.Click
         System.Diagnostics.Process.Start("mailto:elvavan@yahoo.com?subject=Call of Duty 4 Backup Suggestion/Bug")
     End Sub
 End Class

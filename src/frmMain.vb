@@ -63,13 +63,13 @@ Public Class frmMain
                 cboProfiles.Items.Add("All Profiles")
 
                 Dim di As New System.IO.DirectoryInfo(txtProfilesPath.Text)
-                Dim diar1 As System.IO.DirectoryInfo() = If(di.Exists, di.GetDirectories(), New System.IO.DirectoryInfo() {})
-                Dim dra As System.IO.DirectoryInfo
+                Dim profileFolders As System.IO.DirectoryInfo() = If(di.Exists, di.GetDirectories(), New System.IO.DirectoryInfo() {})
+                Dim profileFolder As System.IO.DirectoryInfo
 
-                For Each dra In diar1
+                For Each profileFolder In profileFolders
                     ' Each item is the folder's name. Backup and delete append that text to the
                     ' profiles path.
-                    cboProfiles.Items.Add(dra.Name)
+                    cboProfiles.Items.Add(profileFolder.Name)
                 Next
 
                 cboProfiles.SelectedIndex = 0
@@ -80,8 +80,8 @@ Public Class frmMain
             End If
         Else
             ' The default style offers only OK, so the program exits after this message.
-            Dim HasExited As DialogResult = MsgBox("You must close COD4 before running this utility", , "COD4 is running")
-            If HasExited = DialogResult.OK Then
+            Dim Answer As DialogResult = MsgBox("You must close COD4 before running this utility", , "COD4 is running")
+            If Answer = DialogResult.OK Then
                 Me.Dispose()
                 End
             End If
@@ -118,7 +118,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub Label4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblBug.Click
+    Private Sub lblBug_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblBug.Click
         System.Diagnostics.Process.Start("mailto:elvavan@yahoo.com?subject=Call of Duty 4 Backup Suggestion/Bug")
     End Sub
 
@@ -147,9 +147,9 @@ Public Class frmMain
     End Sub
 
     Private Sub lblProfiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblProfiles.Click
-        Dim responseXml As Process = System.Diagnostics.Process.Start("explorer.exe", Path.GetFullPath(txtProfilesPath.Text))
+        Dim explorer As Process = System.Diagnostics.Process.Start("explorer.exe", Path.GetFullPath(txtProfilesPath.Text))
         ' This blocks the form until the started explorer process exits.
-        responseXml.WaitForExit()
-        responseXml.Dispose()
+        explorer.WaitForExit()
+        explorer.Dispose()
     End Sub
 End Class
