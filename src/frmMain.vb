@@ -6,7 +6,6 @@ Public Class frmMain
 
     Dim InstallPath As String
     Dim SaveFileto As String = "C:\TEMP\Call of Duty Backup\"
-    Dim DeleteFile As String
     Private Sub btnBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBackup.Click
         If cboProfiles.Text = "All Profiles" And Not txtBackupto.Text = "" Then
 
@@ -23,7 +22,6 @@ Public Class frmMain
 
             MsgBox("Your backup is complete! Exiting...")
             End
-            Me.Dispose()
 
             'We are backing up individual profiles
         ElseIf (Not cboProfiles.Text = "All Profiles") And (Not txtBackupto.Text = "") Then
@@ -41,7 +39,6 @@ Public Class frmMain
 
             MsgBox("Your backup is complete! Exiting...")
             End
-            Me.Dispose()
 
         Else
             MsgBox("You must make sure all text boxes are filled in")
@@ -52,7 +49,7 @@ Public Class frmMain
         ' Loading goes ahead only when no process named iw3mp is running. Otherwise the program
         ' shows a message and exits.
         If Process.GetProcessesByName("iw3mp").Length = 0 Then
-            InstallPath = CStr(Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Activision\Call of Duty 4\", "InstallPath", "C:\Program Files\Activision\Call of Duty 4 - Modern Warfare\"))
+            InstallPath = Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Activision\Call of Duty 4\", "InstallPath", "C:\Program Files\Activision\Call of Duty 4 - Modern Warfare\")
             ' If the registry key is missing, GetValue returns Nothing, and this comparison treats
             ' that like an empty string.
             If InstallPath <> "" Then
@@ -141,7 +138,6 @@ Public Class frmMain
                 ' Index 0 is always "All Profiles". It is added first and can never be deleted, so
                 ' it is still there after a removal.
                 cboProfiles.SelectedIndex = 0
-            ElseIf DeleteProfile = DialogResult.No Then
             End If
         End If
     End Sub
